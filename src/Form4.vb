@@ -1,0 +1,144 @@
+Imports SendGrid
+Imports SendGrid.Helpers.Mail
+
+Public Class Form4
+    Private Sub Form4_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        rbn_activation.Checked = False
+        rbn_resetpwd.Checked = False
+        rbn_resetinst.Checked = False
+        rbn_correction.Checked = False
+        rbn_errorreport.Checked = False
+        rbn_specialrequest.Checked = False
+        tbox_support.Text = ""
+
+        eMailSubject = "NULL - USER ERROR SUBJECT"
+        eMailContent = "NULL - USER ERROR EMAIL CONTENT"
+        eMailTextHTM = "NULL - USER ERROR EMAIL HTML BODY"
+
+        If (val1 = 1) Then
+            'User is logged
+            rbn_activation.Enabled = True
+            rbn_resetpwd.Enabled = True
+            rbn_resetinst.Enabled = True
+            rbn_correction.Enabled = True
+            rbn_errorreport.Enabled = True
+            rbn_specialrequest.Enabled = True
+        End If
+        If (val1 = 0) Then
+            'User is not logged (Password, Error, Special)
+            rbn_activation.Enabled = False
+            rbn_resetpwd.Enabled = True
+            rbn_resetinst.Enabled = False
+            rbn_correction.Enabled = False
+            rbn_errorreport.Enabled = True
+            rbn_specialrequest.Enabled = False
+            tbox_support.Enabled = True
+        End If
+    End Sub
+
+    Private Sub btn_cancelrequest_Click(sender As Object, e As EventArgs) Handles btn_cancelrequest.Click
+        Me.Close()
+    End Sub
+
+    Private Sub rbn_activation_CheckedChanged(sender As Object, e As EventArgs) Handles rbn_activation.CheckedChanged
+        eMailSubject = "Activation Account Request"
+        tbox_support.Enabled = False
+        tbox_support.Text = ""
+        tbox_support.Text = eMailSubject + ": " + Chr(13) + Chr(10) + "(ACCOUNT USER INFORMATION WILL BE SENT)"
+    End Sub
+
+    Private Sub rbn_resetpwd_CheckedChanged(sender As Object, e As EventArgs) Handles rbn_resetpwd.CheckedChanged
+        If (val1 = 0) Then
+            'User is not logged (Password, Error, Special)
+            eMailSubject = "Reset Account Password Request (Not Logged)"
+            tbox_support.Enabled = True
+            tbox_support.Text = ""
+            tbox_support.Text = eMailSubject + ": " + Chr(13) + Chr(10) + "(INFORMATION WILL BE VERIFIED AND VALIDATED)" + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "USER: " + "WriteHereYourUser" + Chr(13) + Chr(10) + "EMAIL: " + "WriteHereYourEmail" + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "NAME: " + "WriteHereYourName" + Chr(13) + Chr(10) + "LAST NAME: " + "WriteHereYourLastName" + Chr(13) + Chr(10) + "INSTITUTION: " + "WriteHereYourOrganization"
+        End If
+        If (val1 = 1) Then
+            'User is logged
+            eMailSubject = "Reset Account Password Request"
+            tbox_support.Enabled = False
+            tbox_support.Text = ""
+            tbox_support.Text = eMailSubject + ": " + Chr(13) + Chr(10) + "(ACCOUNT USER INFORMATION WILL BE SENT)"
+
+        End If
+    End Sub
+
+    Private Sub rbn_resetinst_CheckedChanged(sender As Object, e As EventArgs) Handles rbn_resetinst.CheckedChanged
+        eMailSubject = "Reset Account Installation Request"
+        tbox_support.Enabled = True
+        tbox_support.Text = ""
+        tbox_support.Text = eMailSubject + ": " + Chr(13) + Chr(10) + "(ACCOUNT USER INFORMATION WILL BE SENT)" + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "REASON: "
+    End Sub
+
+    Private Sub rbn_correction_CheckedChanged(sender As Object, e As EventArgs) Handles rbn_correction.CheckedChanged
+        eMailSubject = "Update User Information Request"
+        tbox_support.Enabled = True
+        tbox_support.Text = ""
+        tbox_support.Text = eMailSubject + ": " + Chr(13) + Chr(10) + "(ACCOUNT USER INFORMATION WILL BE SENT)" + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "REQUEST: "
+    End Sub
+
+    Private Sub rbn_errorreport_CheckedChanged(sender As Object, e As EventArgs) Handles rbn_errorreport.CheckedChanged
+        If (val1 = 0) Then
+            'User is not logged (Password, Error, Special)
+            eMailSubject = "User Notification and Error Report (Not Logged)"
+            tbox_support.Enabled = True
+            tbox_support.Text = ""
+            tbox_support.Text = eMailSubject + ": " + Chr(13) + Chr(10) + "(INFORMATION WILL BE VERIFIED AND VALIDATED)" + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "USER: " + "WriteHereYourUser" + Chr(13) + Chr(10) + "EMAIL: " + "WriteHereYourEmail" + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "REPORT: "
+        End If
+        If (val1 = 1) Then
+            'User is logged
+            eMailSubject = "User Notification and Error Report"
+            tbox_support.Enabled = True
+            tbox_support.Text = ""
+            tbox_support.Text = eMailSubject + ": " + Chr(13) + Chr(10) + "(ACCOUNT USER INFORMATION WILL BE SENT)" + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "REPORT: "
+
+        End If
+    End Sub
+
+    Private Sub rbn_specialrequest_CheckedChanged(sender As Object, e As EventArgs) Handles rbn_specialrequest.CheckedChanged
+        eMailSubject = "User Special Request"
+        tbox_support.Enabled = True
+        tbox_support.Text = ""
+        tbox_support.Text = eMailSubject + ": " + Chr(13) + Chr(10) + "(ACCOUNT USER INFORMATION WILL BE SENT)" + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "REQUEST: "
+    End Sub
+    Private Sub btn_sendrequest_Click(sender As Object, e As EventArgs) Handles btn_sendrequest.Click
+        'Send Requesting/Support/Contact
+        'Set the Email Content
+        If (val1 = 0) Then
+            eMailContent = tbox_support.Text
+        End If
+        If (val1 = 1) Then
+            eMailContent = tbox_support.Text + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "USER: " + DBuser + Chr(13) + Chr(10) + "EMAIL: " + DBemal + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "NAME: " + DBname + Chr(13) + Chr(10) + "LAST NAME: " + DBapat + Chr(13) + Chr(10) + "INSTITUTION: " + DBuorg + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "USER ID: " + DBidus
+        End If
+
+        Try
+            SendEmail()
+            'Sending Section Completed
+            Me.Close()
+        Catch ex As Exception
+            MsgBox("Error in Sending Request Message: Please Try Again", MsgBoxStyle.Critical, "ERROR SENDING MESSAGE")
+            Me.Close()
+        End Try
+
+    End Sub
+    Private Async Sub SendEmail()
+        Try
+            Dim apiKey = "YOUR_SENDGRID_API_KEY"
+            Dim client As New SendGridClient(apiKey)
+            Dim from As New EmailAddress("noreply@support.example", "Mirario HelpDesk USER")
+            Dim subject As String = eMailSubject
+            Dim [to] As New EmailAddress("support@support.example", "Mirario HelpDesk Support")
+            Dim plainTextContent As String = eMailContent
+            Dim htmlContent As String = ""
+            Dim msg = MailHelper.CreateSingleEmail(from, [to], subject, plainTextContent, htmlContent)
+            Dim response = Await client.SendEmailAsync(msg)
+            MsgBox("Message was sent to MIRARIO SUPPORT TEAM", MsgBoxStyle.Information, "MESSAGE SUCCESSFULLY SENT")
+        Catch ex As Exception
+            Dim ErrorExceptionMessage = ex.Message
+            MessageBox.Show("Error: " & ErrorExceptionMessage, "Error in HOST SERVICE for message processing", MessageBoxButtons.OK)
+        End Try
+    End Sub
+
+End Class
