@@ -27,6 +27,10 @@ Partial Public Class Form1
         ActualizarTiempo()
     End Sub
 
+    Private Sub ActualizarTiempo()
+        lbl_actividad.Text = Format(tchora, "00") & ":" & Format(tcminuto, "00") & ":" & Format(tcsegundo, "00")
+    End Sub
+
     Private Sub btn_usrpath_Click(sender As Object, e As EventArgs) Handles btn_usrpath.Click
         Dim FolderBrowserDialog1 As New FolderBrowserDialog
         ' Show the FolderBrowserDialog.

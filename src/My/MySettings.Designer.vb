@@ -43,5 +43,27 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("server=127.0.0.1;port=3306;database=secure_launcher;user id=launcher;password=launcher")>  _
+        Public ReadOnly Property connstring() As String
+            Get
+                Return CType(Me("connstring"),String)
+            End Get
+        End Property
     End Class
+    
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
+    Friend Module MySettingsProperty
+        
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
+        Friend ReadOnly Property Settings() As Global.LicenseChecker.My.MySettings
+            Get
+                Return Global.LicenseChecker.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace
