@@ -8,5 +8,5 @@ CREATE TABLE IF NOT EXISTS licenses (
   institution VARCHAR(255) NOT NULL DEFAULT '',
   serialkey VARCHAR(64) NOT NULL DEFAULT '',
   active TINYINT NOT NULL DEFAULT 0,
-  membership DATE NULL
+  membership DATE NOT NULL
 );
