@@ -496,7 +496,7 @@ Partial Public Class Form1
                     DecryptFile(strLogMD5, folderpath & "\EFILE.TXT", folderpath & "\FILE.TXT")
                     DecryptFile(strLogMD5, folderpath & "\EFILE-MR.COR", folderpath & "\FILE-MR.COR")
 
-                    LoadenT275 = 1
+                    LoadenMNUC = 1
 
                 Catch
                     MsgBox("Unable to Proceed with DB Implementation", vbCritical, "ERROR IN FILE PROCESSING")
@@ -889,7 +889,7 @@ Partial Public Class Form1
                     DecryptFile(strLogMD5, folderpath & "\EFILE-MR.COR", folderpath & "\FILE-MR.COR")
                     DecryptFile(strLogMD5, folderpath & "\EFILE.COR", folderpath & "\FILE.COR")
 
-                    LoadenTRST = 1
+                    LoadesTRST = 1
                 Catch
                     MsgBox("Imposible realizar la carga de la DB", vbCritical, "ERROR EN EL PROCESAMIENTO DE ARCHIVOS")
                     Me.Close()
