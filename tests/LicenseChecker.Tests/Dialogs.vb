@@ -1,6 +1,6 @@
 ''' <summary>
-''' Answers the message boxes that a test's own path opens: a timer clicks the named button of each
-''' one, and the captions are returned in the order the boxes came.
+''' Answers the dialogs that a test's own path opens (message boxes, the folder browser): a timer
+''' clicks the named button of each one, and their captions are returned in the order they came.
 ''' </summary>
 Public Module Dialogs
 
@@ -9,9 +9,12 @@ Public Module Dialogs
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If box.GetType().Name = "MessageBoxForm" AndAlso box.Visible Then
+                                   If box.GetType().Namespace = "System.Windows.Forms" AndAlso box.Visible Then
+                                       For Each folders As TreeView In box.Controls.OfType(Of TreeView)
+                                           folders.SelectedNode = folders.Nodes(0)
+                                       Next
                                        captions.Add(box.Text)
-                                       box.Controls.OfType(Of Button).First(Function(b) b.Text = button).PerformClick()
+                                       Buttons(box).First(Function(b) b.Text = button).PerformClick()
                                    End If
                                Next
                            End Sub
@@ -27,6 +30,10 @@ Public Module Dialogs
             t.Dispose()
         End Try
         Return captions
+    End Function
+
+    Private Function Buttons(ByVal parent As Control) As IEnumerable(Of Button)
+        Return parent.Controls.OfType(Of Button).Concat(parent.Controls.Cast(Of Control).SelectMany(Function(c) Buttons(c)))
     End Function
 
 End Module

@@ -26,6 +26,11 @@ Public MustInherit Class FormsTest
         For Each user As String In users
             Sql("DELETE FROM licenses WHERE user = @p0", user)
         Next
+        Finish()
+    End Sub
+
+    ''' <summary>What a test class cleans up beside the forms and rows.</summary>
+    Protected Overridable Sub Finish()
     End Sub
 
     ''' <summary>Adds a licences row for the test; none of them passes the licence check.</summary>

@@ -2,6 +2,7 @@ Imports LicenseChecker
 Imports LicenseChecker.My
 
 Public Class StartTests
+    Inherits FormsTest
 
     <Fact>
     Public Sub StartOpensForm1AndLoadResetsTheSharedState()
@@ -35,7 +36,6 @@ Public Class StartTests
         f.Timer_check.Enabled = False
         Assert.Equal("01:00:00", f.lbl_actividad.Text)
         Assert.Equal(0, tcmilisegundo)
-        MyProject.Forms.Form1 = Nothing
     End Sub
 
 End Class
