@@ -126,7 +126,7 @@ Public Class Form4
     Private Async Sub SendEmail()
         Try
             Dim apiKey = "YOUR_SENDGRID_API_KEY"
-            Dim client As New SendGridClient(apiKey)
+            Dim client As New SendGridClient(apiKey, My.Settings.SendGridHost)
             Dim from As New EmailAddress("noreply@support.example", "Mirario HelpDesk USER")
             Dim subject As String = eMailSubject
             Dim [to] As New EmailAddress("support@support.example", "Mirario HelpDesk Support")

@@ -52,6 +52,15 @@ Namespace My
                 Return CType(Me("connstring"),String)
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:5025")>  _
+        Public ReadOnly Property SendGridHost() As String
+            Get
+                Return CType(Me("SendGridHost"),String)
+            End Get
+        End Property
     End Class
     
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
