@@ -67,6 +67,7 @@ Public Class LaunchTests
     Public Sub CloseSavesTheWorkFilesEncryptedAndRemovesTheWorkFolder()
         Dim f = Run("rbn_en", "rbn_dbdoc")
         Dim program As Process = Process.GetProcessById(pid)
+        Assert.False(program.WaitForExit(1500))
         IO.File.WriteAllText(folderpath & "/FILE.SIS", "changed by the user")
         f.btn_salir.PerformClick()
         Assert.Equal("changed by the user", Decrypted(install & "/EN/DBU/IDOC/DOCENTE.SIS"))
