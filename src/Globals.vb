@@ -46,26 +46,23 @@ Public Module Globals
         End Using
     End Function
 
-    ' AES, with its key and IV taken from the SHA-256 and MD5 hashes of the key string.
-    Private Function CrearAes(ByVal key As String) As Aes
-        Dim aesAlg As Aes = Aes.Create()
-        aesAlg.Key = SHA256.Create().ComputeHash(Encoding.UTF8.GetBytes(key))
-        aesAlg.IV = MD5.Create().ComputeHash(Encoding.UTF8.GetBytes(key))
-        Return aesAlg
-    End Function
-
     Public Sub EncryptFile(ByVal key As String, ByVal inFile As String, ByVal outFile As String)
-        Using aesAlg As Aes = CrearAes(key)
-            Dim data As Byte() = File.ReadAllBytes(inFile)
-            File.WriteAllBytes(outFile, aesAlg.CreateEncryptor().TransformFinalBlock(data, 0, data.Length))
-        End Using
+        Transformar(key, True, inFile, outFile)
     End Sub
 
     ''' <summary>Throws CryptographicException on a wrong key or a damaged file.</summary>
     Public Sub DecryptFile(ByVal key As String, ByVal inFile As String, ByVal outFile As String)
-        Using aesAlg As Aes = CrearAes(key)
+        Transformar(key, False, inFile, outFile)
+    End Sub
+
+    ' AES, with its key and IV taken from the SHA-256 and MD5 hashes of the key string.
+    Private Sub Transformar(ByVal key As String, ByVal encrypt As Boolean, ByVal inFile As String, ByVal outFile As String)
+        Using aesAlg As Aes = Aes.Create()
+            aesAlg.Key = SHA256.Create().ComputeHash(Encoding.UTF8.GetBytes(key))
+            aesAlg.IV = MD5.Create().ComputeHash(Encoding.UTF8.GetBytes(key))
+            Dim transform As ICryptoTransform = If(encrypt, aesAlg.CreateEncryptor(), aesAlg.CreateDecryptor())
             Dim data As Byte() = File.ReadAllBytes(inFile)
-            File.WriteAllBytes(outFile, aesAlg.CreateDecryptor().TransformFinalBlock(data, 0, data.Length))
+            File.WriteAllBytes(outFile, transform.TransformFinalBlock(data, 0, data.Length))
         End Using
     End Sub
 

@@ -20,6 +20,8 @@ Public Class LaunchTests
 
     Protected Overrides Sub Finish()
         Directory.Delete(install, True)
+        ' A failed test may leave the work folder, and the stand-in runs until it is gone.
+        If folderpath <> "" AndAlso Directory.Exists(folderpath) Then Directory.Delete(folderpath, True)
     End Sub
 
     Private Function Licensed(ByVal language As String, ByVal database As String) As Form1
