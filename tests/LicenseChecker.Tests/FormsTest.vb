@@ -58,14 +58,14 @@ Public MustInherit Class FormsTest
     End Sub
 
     ''' <summary>Shows Form1 and logs in through Form2 with the given user and password.</summary>
-    Protected Function LogIn(ByVal user As String, ByVal password As String, Optional ByVal boxes As Integer = 1) As List(Of String)
+    Protected Function LogIn(ByVal user As String, ByVal password As String) As List(Of String)
         Dim f1 = MyProject.Forms.Form1
         f1.Show()
         f1.btn_login.PerformClick()
         Dim f2 = MyProject.Forms.Form2
         f2.txt_loguser.Text = user
         f2.txt_logpass.Text = password
-        Return Dialogs.Answer(Sub() f2.btn_logon.PerformClick(), boxes)
+        Return Dialogs.Answer(Sub() f2.btn_logon.PerformClick())
     End Function
 
 End Class
