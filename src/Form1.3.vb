@@ -79,6 +79,9 @@ Partial Public Class Form1
             My.Computer.FileSystem.CreateDirectory(folderpath)
         Catch
             MsgBox("ERROR: Unable to create SECURE work folder." & vbCrLf & "This software will close automatically.", vbCritical, "SECURE: Work folder was not created.")
+            folderpath = ""
+            Me.Close()
+            Exit Sub
         End Try
         'COPY PICTURE
         Try
@@ -108,7 +111,7 @@ Partial Public Class Form1
 
                 ' Every practice block follows the same pattern. Required files are copied into
                 ' the work folder under an EFILE name; any failure among them goes to the Catch,
-                ' which shows the message and closes the form. The .RES, -REF and -ACT files sit
+                ' which shows the message, closes the form and ends the launch. The .RES, -REF and -ACT files sit
                 ' in their own empty Try blocks, so a missing one is skipped and the launch goes
                 ' on without it. Those files keep the FILE name directly and are never passed to
                 ' DecryptFile.
@@ -175,6 +178,7 @@ Partial Public Class Form1
                 Catch
                     MsgBox("Unable to Proceed with DB Implementation", vbCritical, "ERROR IN FILE PROCESSING")
                     Me.Close()
+                    Exit Sub
                 End Try
             End If
 
@@ -225,6 +229,7 @@ Partial Public Class Form1
                 Catch
                     MsgBox("Unable to Proceed with DB Implementation", vbCritical, "ERROR IN FILE PROCESSING")
                     Me.Close()
+                    Exit Sub
                 End Try
             End If
 
@@ -270,6 +275,7 @@ Partial Public Class Form1
                 Catch
                     MsgBox("Unable to Proceed with DB Implementation", vbCritical, "ERROR IN FILE PROCESSING")
                     Me.Close()
+                    Exit Sub
                 End Try
             End If
 
@@ -325,6 +331,7 @@ Partial Public Class Form1
                 Catch
                     MsgBox("Unable to Proceed with DB Implementation", vbCritical, "ERROR IN FILE PROCESSING")
                     Me.Close()
+                    Exit Sub
                 End Try
             End If
 
@@ -368,6 +375,7 @@ Partial Public Class Form1
                 Catch
                     MsgBox("Unable to Proceed with DB Implementation", vbCritical, "ERROR IN FILE PROCESSING")
                     Me.Close()
+                    Exit Sub
                 End Try
             End If
 
@@ -411,6 +419,7 @@ Partial Public Class Form1
                 Catch
                     MsgBox("Unable to Proceed with DB Implementation", vbCritical, "ERROR IN FILE PROCESSING")
                     Me.Close()
+                    Exit Sub
                 End Try
             End If
 
@@ -457,6 +466,7 @@ Partial Public Class Form1
                 Catch
                     MsgBox("Unable to Proceed with DB Implementation", vbCritical, "ERROR IN FILE PROCESSING")
                     Me.Close()
+                    Exit Sub
                 End Try
             End If
 
@@ -501,6 +511,7 @@ Partial Public Class Form1
                 Catch
                     MsgBox("Unable to Proceed with DB Implementation", vbCritical, "ERROR IN FILE PROCESSING")
                     Me.Close()
+                    Exit Sub
                 End Try
             End If
 
@@ -545,6 +556,7 @@ Partial Public Class Form1
                 Catch
                     MsgBox("Unable to Proceed with DB Implementation", vbCritical, "ERROR IN FILE PROCESSING")
                     Me.Close()
+                    Exit Sub
                 End Try
             End If
 
@@ -590,6 +602,7 @@ Partial Public Class Form1
                 Catch
                     MsgBox("Unable to Proceed with DB Implementation", vbCritical, "ERROR IN FILE PROCESSING")
                     Me.Close()
+                    Exit Sub
                 End Try
             End If
         End If
@@ -658,6 +671,7 @@ Partial Public Class Form1
                 Catch
                     MsgBox("Imposible realizar la carga de la DB", vbCritical, "ERROR EN EL PROCESAMIENTO DE ARCHIVOS")
                     Me.Close()
+                    Exit Sub
                 End Try
             End If
 
@@ -705,6 +719,7 @@ Partial Public Class Form1
                 Catch
                     MsgBox("Imposible realizar la carga de la DB", vbCritical, "ERROR EN EL PROCESAMIENTO DE ARCHIVOS")
                     Me.Close()
+                    Exit Sub
                 End Try
             End If
 
@@ -749,6 +764,7 @@ Partial Public Class Form1
                 Catch
                     MsgBox("Imposible realizar la carga de la DB", vbCritical, "ERROR EN EL PROCESAMIENTO DE ARCHIVOS")
                     Me.Close()
+                    Exit Sub
                 End Try
             End If
 
@@ -802,6 +818,7 @@ Partial Public Class Form1
                 Catch
                     MsgBox("Imposible realizar la carga de la DB", vbCritical, "ERROR EN EL PROCESAMIENTO DE ARCHIVOS")
                     Me.Close()
+                    Exit Sub
                 End Try
             End If
 
@@ -848,6 +865,7 @@ Partial Public Class Form1
                 Catch
                     MsgBox("Imposible realizar la carga de la DB", vbCritical, "ERROR EN EL PROCESAMIENTO DE ARCHIVOS")
                     Me.Close()
+                    Exit Sub
                 End Try
             End If
 
@@ -893,6 +911,7 @@ Partial Public Class Form1
                 Catch
                     MsgBox("Imposible realizar la carga de la DB", vbCritical, "ERROR EN EL PROCESAMIENTO DE ARCHIVOS")
                     Me.Close()
+                    Exit Sub
                 End Try
             End If
 
@@ -937,6 +956,7 @@ Partial Public Class Form1
                 Catch
                     MsgBox("Imposible realizar la carga de la DB", vbCritical, "ERROR EN EL PROCESAMIENTO DE ARCHIVOS")
                     Me.Close()
+                    Exit Sub
                 End Try
             End If
 
@@ -983,6 +1003,7 @@ Partial Public Class Form1
                 Catch
                     MsgBox("Imposible realizar la carga de la DB", vbCritical, "ERROR EN EL PROCESAMIENTO DE ARCHIVOS")
                     Me.Close()
+                    Exit Sub
                 End Try
             End If
 
@@ -1029,6 +1050,7 @@ Partial Public Class Form1
                 Catch
                     MsgBox("Imposible realizar la carga de la DB", vbCritical, "ERROR EN EL PROCESAMIENTO DE ARCHIVOS")
                     Me.Close()
+                    Exit Sub
                 End Try
             End If
 
@@ -1073,6 +1095,7 @@ Partial Public Class Form1
                 Catch
                     MsgBox("Imposible realizar la carga de la DB", vbCritical, "ERROR EN EL PROCESAMIENTO DE ARCHIVOS")
                     Me.Close()
+                    Exit Sub
                 End Try
             End If
         End If
@@ -1086,15 +1109,17 @@ Partial Public Class Form1
         ' using UTF-8 without a byte order mark.
         objWriter = New System.IO.StreamWriter(spathfile)
 
-        ' The settings text is built only on this branch. The other branch shows a message and
-        ' closes the form.
+        ' The settings text is built only on this branch. The other branch shows a message, closes
+        ' the form and ends the launch.
         If userpath <> "" Or userpath = " " Then
             ' SPATH.TXT holds five CRLF-separated lines in this order: the work folder, userpath,
             ' the UserManual folder under currentdirectory, PracticaMod, and DBuser.
             spathtext = (folderpath & vbCrLf & userpath & vbCrLf & userman & vbCrLf & PracticaMod & vbCrLf & DBuser)
         Else
             MsgBox("No USER PATH defined", vbCritical, "USER PATH INFORMATION")
+            objWriter.Close()
             Me.Close()
+            Exit Sub
 
         End If
 
