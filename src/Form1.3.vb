@@ -58,7 +58,7 @@ Partial Public Class Form1
         Dim rand1 As String = Convert.ToString(random1)
         Dim rand2 As String = Convert.ToString(random2)
         Dim rand3 As String = Convert.ToString(random3)
-        Dim rand4 As String = Convert.ToString(random3)
+        Dim rand4 As String = Convert.ToString(random4)
 
         ' The temp path is kept in temppath as well as being used to build folderpath.
         temppath = Path.GetTempPath()
