@@ -1290,13 +1290,16 @@ Partial Public Class Form1
 
 
             ' The process stopped is the one with the stored pid, not one taken from the name
-            ' lookup. If no process has that id, GetProcessById throws. Nothing here catches it,
-            ' so the working folder below would then not be deleted.
+            ' lookup. If no process has that id any more, GetProcessById throws and there is
+            ' nothing to stop, so the working folder below is still deleted.
             If runPs.Length > 0 Then
-                Dim p As Process = Process.GetProcessById(pid)
-                ' Kill returns without waiting for the process to exit. Files it still holds open
-                ' in the working folder may remain locked for a moment.
-                p.Kill()
+                Try
+                    Dim p As Process = Process.GetProcessById(pid)
+                    ' Kill returns without waiting for the process to exit. Files it still holds
+                    ' open in the working folder may remain locked for a moment.
+                    p.Kill()
+                Catch
+                End Try
             End If
 
         End If
