@@ -134,6 +134,7 @@ Public Class Form4
             Dim htmlContent As String = ""
             Dim msg = MailHelper.CreateSingleEmail(from, [to], subject, plainTextContent, htmlContent)
             Dim response = Await client.SendEmailAsync(msg)
+            If Not response.IsSuccessStatusCode Then Throw New Exception(response.StatusCode.ToString())
             MsgBox("Message was sent to MIRARIO SUPPORT TEAM", MsgBoxStyle.Information, "MESSAGE SUCCESSFULLY SENT")
         Catch ex As Exception
             Dim ErrorExceptionMessage = ex.Message
