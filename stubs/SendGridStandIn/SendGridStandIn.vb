@@ -29,6 +29,7 @@ Public Module SendGridStandIn
                                             Answer(listener.GetContext(), outbox)
                                         Catch ex As HttpListenerException
                                         Catch ex As ObjectDisposedException
+                                            Exit While
                                         End Try
                                     End While
                                 End Sub) With {.IsBackground = True}
