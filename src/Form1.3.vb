@@ -12,7 +12,9 @@ Partial Public Class Form1
     ''' the blocks below must be kept.
     ''' </summary>
     Private Sub btn_gothere_Click(sender As Object, e As EventArgs) Handles btn_gothere.Click
-
+        ' With no language checked there is no program to write and start, so, as with Restore DB,
+        ' nothing is done and the form stays as it is.
+        If rbn_en.Checked = False And rbn_es.Checked = False Then Exit Sub
 
         ' Every language and practice selector, plus the sign-in, password, reset and path
         ' buttons, is disabled so the selection cannot change while files are being written. Only

@@ -66,12 +66,12 @@ Public Class LaunchTests
     End Sub
 
     <Fact>
-    Public Sub RunSecureStopsWithoutStartingTheProgramWhenAFileOrTheUserPathIsMissing()
+    Public Sub RunSecureStopsWithoutStartingTheProgramWhenAFileTheUserPathOrTheLanguageIsMissing()
         IO.File.Delete(install & "/EN/DBU/IDOC/DOCENTE.MAZ")
-        For Each c In {("rbn_en", "rbn_dbdoc", install, "ERROR IN FILE PROCESSING"), ("rbn_es", "rbn_dbtrs", "", "USER PATH INFORMATION")}
+        For Each c In {("rbn_en", "rbn_dbdoc", install, {"ERROR IN FILE PROCESSING"}), ("rbn_es", "rbn_dbtrs", "", {"USER PATH INFORMATION"}), ("", "rbn_dbdoc", install, New String() {})}
             Dim f = Licensed(c.Item1, c.Item2)
             userpath = c.Item3 : f.btn_gothere.Enabled = True
-            Assert.Equal({c.Item4}, Dialogs.Answer(Sub() f.btn_gothere.PerformClick()))
+            Assert.Equal(c.Item4, Dialogs.Answer(Sub() f.btn_gothere.PerformClick(), c.Item4.Length))
             Assert.Equal(0, pid)
             Assert.False(Directory.Exists(folderpath))
         Next
