@@ -1,7 +1,3 @@
-Imports System.IO
-Imports System.Security.Cryptography
-Imports System.Text
-
 ''' <summary>
 ''' State shared by every form of the launcher, and the functions that the forms call on it.
 ''' </summary>
