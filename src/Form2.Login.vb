@@ -25,7 +25,7 @@ Partial Public Class Form2
                         DBname = data("name").ToString()
                         DBapat = data("lastname").ToString()
                         DBuorg = data("institution").ToString()
-                        val1 = 1
+                        loggedin = 1
 
                         Form1.pib_login.Image = My.Resources.ok
                         Form1.lbl_indlogin.Text = "Logged in"

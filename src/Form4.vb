@@ -15,7 +15,7 @@ Public Class Form4
         eMailContent = "NULL - USER ERROR EMAIL CONTENT"
         eMailTextHTM = "NULL - USER ERROR EMAIL HTML BODY"
 
-        If (val1 = 1) Then
+        If (loggedin = 1) Then
             'User is logged
             rbn_activation.Enabled = True
             rbn_resetpwd.Enabled = True
@@ -24,7 +24,7 @@ Public Class Form4
             rbn_errorreport.Enabled = True
             rbn_specialrequest.Enabled = True
         End If
-        If (val1 = 0) Then
+        If (loggedin = 0) Then
             'User is not logged (Password, Error, Special)
             rbn_activation.Enabled = False
             rbn_resetpwd.Enabled = True
@@ -48,14 +48,14 @@ Public Class Form4
     End Sub
 
     Private Sub rbn_resetpwd_CheckedChanged(sender As Object, e As EventArgs) Handles rbn_resetpwd.CheckedChanged
-        If (val1 = 0) Then
+        If (loggedin = 0) Then
             'User is not logged (Password, Error, Special)
             eMailSubject = "Reset Account Password Request (Not Logged)"
             tbox_support.Enabled = True
             tbox_support.Text = ""
             tbox_support.Text = eMailSubject + ": " + Chr(13) + Chr(10) + "(INFORMATION WILL BE VERIFIED AND VALIDATED)" + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "USER: " + "WriteHereYourUser" + Chr(13) + Chr(10) + "EMAIL: " + "WriteHereYourEmail" + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "NAME: " + "WriteHereYourName" + Chr(13) + Chr(10) + "LAST NAME: " + "WriteHereYourLastName" + Chr(13) + Chr(10) + "INSTITUTION: " + "WriteHereYourOrganization"
         End If
-        If (val1 = 1) Then
+        If (loggedin = 1) Then
             'User is logged
             eMailSubject = "Reset Account Password Request"
             tbox_support.Enabled = False
@@ -80,14 +80,14 @@ Public Class Form4
     End Sub
 
     Private Sub rbn_errorreport_CheckedChanged(sender As Object, e As EventArgs) Handles rbn_errorreport.CheckedChanged
-        If (val1 = 0) Then
+        If (loggedin = 0) Then
             'User is not logged (Password, Error, Special)
             eMailSubject = "User Notification and Error Report (Not Logged)"
             tbox_support.Enabled = True
             tbox_support.Text = ""
             tbox_support.Text = eMailSubject + ": " + Chr(13) + Chr(10) + "(INFORMATION WILL BE VERIFIED AND VALIDATED)" + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "USER: " + "WriteHereYourUser" + Chr(13) + Chr(10) + "EMAIL: " + "WriteHereYourEmail" + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "REPORT: "
         End If
-        If (val1 = 1) Then
+        If (loggedin = 1) Then
             'User is logged
             eMailSubject = "User Notification and Error Report"
             tbox_support.Enabled = True
@@ -106,10 +106,10 @@ Public Class Form4
     Private Sub btn_sendrequest_Click(sender As Object, e As EventArgs) Handles btn_sendrequest.Click
         'Send Requesting/Support/Contact
         'Set the Email Content
-        If (val1 = 0) Then
+        If (loggedin = 0) Then
             eMailContent = tbox_support.Text
         End If
-        If (val1 = 1) Then
+        If (loggedin = 1) Then
             eMailContent = tbox_support.Text + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "USER: " + DBuser + Chr(13) + Chr(10) + "EMAIL: " + DBemal + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "NAME: " + DBname + Chr(13) + Chr(10) + "LAST NAME: " + DBapat + Chr(13) + Chr(10) + "INSTITUTION: " + DBuorg + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "USER ID: " + DBidus
         End If
 

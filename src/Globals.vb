@@ -25,7 +25,7 @@ Public Module Globals
     Public optpwd0, optpwd1, optpwd2, optpwd3 As Integer
 
     ' 1 once a user has logged in.
-    Public val1 As Integer
+    Public loggedin As Integer
 
     Public eMailSubject, eMailContent, eMailTextHTM As String
 

@@ -13,7 +13,7 @@ Public MustInherit Class FormsTest
     Private ReadOnly users As New List(Of String)
 
     Protected Sub New()
-        val1 = 0 : pid = 0 : folderpath = "" : userpath = ""
+        loggedin = 0 : pid = 0 : folderpath = "" : userpath = ""
         DBuser = Nothing : DBpass = Nothing
         connstring = MySettings.Default.connstring
     End Sub

@@ -27,7 +27,7 @@ Public Class LaunchTests
     Private Function Licensed(ByVal language As String, ByVal database As String) As Form1
         Dim f = MyProject.Forms.Form1
         f.Show()
-        val1 = 1 : DBuser = "t_user" : userpath = install
+        loggedin = 1 : DBuser = "t_user" : userpath = install
         For Each rbn As RadioButton In f.gbox_lang.Controls.OfType(Of RadioButton).Concat(f.gbox_dbu.Controls.OfType(Of RadioButton))
             rbn.Enabled = True
             rbn.Checked = rbn.Name = language Or rbn.Name = database

@@ -17,7 +17,7 @@ Public Class LoginTests
         Assert.Equal({"ERROR: INVALID USER OR PASSWORD"}, LogIn("t_nobody", "Right1"))
         connstring = "server=127.0.0.1;port=1;database=secure_launcher;user id=launcher;password=launcher"
         Assert.Equal({"ERROR: CONNECTION NOT ESTABLISHED"}, LogIn("t_refused", "Right1"))
-        Assert.Equal(0, val1)
+        Assert.Equal(0, loggedin)
         Assert.Null(DBuser)
         Assert.False(MyProject.Forms.Form1.btn_changepwd.Enabled)
         Assert.False(GatedEnabled())
@@ -27,7 +27,7 @@ Public Class LoginTests
     Public Sub ExpiredMembershipLogsInButKeepsTheDatabasesClosed()
         AddLicense("t_expired", "Right1", "KEY-1", 1, Today.AddDays(-1))
         Assert.Equal({"ERROR: LICENSE NOT IN FORCE"}, LogIn("t_expired", "Right1"))
-        Assert.Equal(1, val1)
+        Assert.Equal(1, loggedin)
         Assert.Equal({"t_expired", "t_expired@mail.example", "Ana", "Lopez", "Hospital"}, {DBuser, DBemal, DBname, DBapat, DBuorg})
         Assert.Equal(MD5EncryptString("Right1"), DBpass)
         Assert.Equal("t_expired", MyProject.Forms.Form1.lbl_user.Text)

@@ -29,7 +29,7 @@ Public Class SupportTests
             MyProject.Forms.Form1.btn_support.PerformClick()
             Assert.Equal({"Error in HOST SERVICE for message processing"}, Dialogs.Answer(Sub() MyProject.Forms.Form4.btn_sendrequest.PerformClick()))
             Assert.Equal({"MESSAGE SUCCESSFULLY SENT"}, SendErrorReport())
-            val1 = 1 : DBuser = "t_user" : DBemal = "t@mail.example" : DBname = "Ana" : DBapat = "Lopez" : DBuorg = "Hospital" : DBidus = "42"
+            loggedin = 1 : DBuser = "t_user" : DBemal = "t@mail.example" : DBname = "Ana" : DBapat = "Lopez" : DBuorg = "Hospital" : DBidus = "42"
             Assert.Equal({"MESSAGE SUCCESSFULLY SENT"}, SendErrorReport())
         Finally
             standIn.Close()
