@@ -55,17 +55,17 @@ Partial Public Class Form3
         user_confirmpassword = tbox_nwcpwd.Text
         If user_oldpassword <> "" And user_newpassword <> "" And user_confirmpassword <> "" Then
             Dim pwd_chk As String = MD5EncryptString(user_oldpassword)
-            Dim pwd_enc As String = MD5EncryptString(user_newpassword)
-            Dim pwd_new As String = MD5EncryptString(user_confirmpassword)
+            Dim pwd_new As String = MD5EncryptString(user_newpassword)
+            Dim pwd_confirm As String = MD5EncryptString(user_confirmpassword)
             If pwd_chk = DBpass Then
-                If pwd_enc = pwd_new Then
+                If pwd_new = pwd_confirm Then
                     Using con As New MySqlConnection(connstring)
                         Try
                             con.Open()
 
                             Dim sql As String = "UPDATE licenses SET password=@password WHERE user= @user"
                             Dim cmd As New MySqlCommand(sql, con)
-                            cmd.Parameters.AddWithValue("@password", pwd_enc)
+                            cmd.Parameters.AddWithValue("@password", pwd_new)
                             cmd.Parameters.AddWithValue("@user", DBuser)
                             Dim data As MySqlDataReader = cmd.ExecuteReader
                             MsgBox("Password has been successfully updated, please login again", MsgBoxStyle.Information, "USER PASSWORD UPDATED")
