@@ -43,24 +43,18 @@ Partial Public Class Form1
         ' The timer is switched on before any file work starts, so it is already running while the
         ' work folder is being prepared.
         Timer_check.Enabled = True
-        Dim low As Integer = 9999
-        Dim high As Integer = 1000
+        Dim high As Integer = 9999
+        Dim low As Integer = 1000
         ' Randomize() with no argument seeds Rnd from the system timer, so each launch gets a
         ' different folder name.
         Randomize()
         ' Rnd() returns a value in [0, 1), so Int((9999 - 1000 + 1) * Rnd()) gives 0 to 8999, and
         ' adding 1000 gives 1000 to 9999. Every segment therefore has exactly four digits. For
-        ' example, Rnd() = 0.5 gives Int(9000 * 0.5) + 1000 = 5500. The names run the other way
-        ' round from the values: high holds the lower bound and low holds the upper bound.
-        Dim random1 As Integer = Int((low - high + 1) * Rnd()) + high
-        Dim random2 As Integer = Int((low - high + 1) * Rnd()) + high
-        Dim random3 As Integer = Int((low - high + 1) * Rnd()) + high
-        Dim random4 As Integer = Int((low - high + 1) * Rnd()) + high
-
-        Dim rand1 As String = Convert.ToString(random1)
-        Dim rand2 As String = Convert.ToString(random2)
-        Dim rand3 As String = Convert.ToString(random3)
-        Dim rand4 As String = Convert.ToString(random4)
+        ' example, Rnd() = 0.5 gives Int(9000 * 0.5) + 1000 = 5500.
+        Dim random1 As Integer = Int((high - low + 1) * Rnd()) + low
+        Dim random2 As Integer = Int((high - low + 1) * Rnd()) + low
+        Dim random3 As Integer = Int((high - low + 1) * Rnd()) + low
+        Dim random4 As Integer = Int((high - low + 1) * Rnd()) + low
 
         ' The temp path is kept in temppath as well as being used to build folderpath.
         temppath = Path.GetTempPath()
@@ -68,7 +62,7 @@ Partial Public Class Form1
         ' Path.GetTempPath() returns a path that already ends in a directory separator, so the
         ' four segments can be appended without one. The result is a folder of 16 digits directly
         ' under the temp directory.
-        folderpath = temppath + rand1 + rand2 + rand3 + rand4
+        folderpath = temppath & random1 & random2 & random3 & random4
         ' The executable name here must match the name written by File.WriteAllBytes in each
         ' language branch, because this path is later passed to Activacion() through miarchivo and
         ' to Shell.
