@@ -14,9 +14,8 @@ Partial Public Class Form1
         ' This warning is always in English, whichever language button is checked. It is the only
         ' confirmation before working files are overwritten.
         Dim _answer = MsgBox("This action will restore to ORIGINALS files for DB selected, all user's stored analysis for selected DB will be erased. Are you sure to proceed?", MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel, "SECURE DB WARNING!!!")
-        ' 1 is MsgBoxResult.Ok. Cancel, including pressing Esc, returns 2 and goes to the Else
-        ' branch.
-        If _answer = 1 Then
+        ' Cancel, including pressing Esc, goes to the Else branch.
+        If _answer = MsgBoxResult.Ok Then
             ' The two language checks are separate Ifs, not If/ElseIf. If neither rbn_en nor
             ' rbn_es is checked, confirming does nothing: no copy, no message, and the form stays
             ' open. Likewise, if no module button is checked inside a language block, nothing

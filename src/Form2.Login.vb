@@ -74,7 +74,7 @@ Partial Public Class Form2
     End Sub
 
     Private Sub txt_logpass_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_logpass.KeyPress
-        If Asc(e.KeyChar) <> 8 Then
+        If e.KeyChar <> ControlChars.Back Then
             Dim letrasvalidas As String = "#$&=+-!¡¿?%()_<>@0123456789áéíóúÁÉÍÓÚabcdefghijklmnñopqrstuvwxyzABCDEFGHIJKLMNÑOPQRSTUVWXYZ"
             If letrasvalidas.Contains(e.KeyChar.ToString.ToLower) = False Then
                 e.KeyChar = ""

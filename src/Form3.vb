@@ -91,7 +91,7 @@ Partial Public Class Form3
     End Sub
 
     Private Sub tbox_oldpwd_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles tbox_oldpwd.KeyPress
-        If Asc(e.KeyChar) <> 8 Then
+        If e.KeyChar <> ControlChars.Back Then
             Dim letrasvalidas As String = "#$&=+-!¡¿?%()_<>@0123456789áéíóúÁÉÍÓÚabcdefghijklmnñopqrstuvwxyzABCDEFGHIJKLMNÑOPQRSTUVWXYZ"
             If letrasvalidas.Contains(e.KeyChar.ToString.ToLower) = False Then
                 e.KeyChar = ""
@@ -101,7 +101,7 @@ Partial Public Class Form3
     End Sub
 
     Private Sub tbox_newpwd_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles tbox_newpwd.KeyPress
-        If Asc(e.KeyChar) <> 8 Then
+        If e.KeyChar <> ControlChars.Back Then
             Dim letrasvalidas As String = "#$&=+-!¡¿?%()_<>@0123456789áéíóúÁÉÍÓÚabcdefghijklmnñopqrstuvwxyzABCDEFGHIJKLMNÑOPQRSTUVWXYZ"
             If letrasvalidas.Contains(e.KeyChar.ToString.ToLower) = False Then
                 e.KeyChar = ""
@@ -111,7 +111,7 @@ Partial Public Class Form3
     End Sub
 
     Private Sub tbox_nwcpwd_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles tbox_nwcpwd.KeyPress
-        If Asc(e.KeyChar) <> 8 Then
+        If e.KeyChar <> ControlChars.Back Then
             Dim letrasvalidas As String = "#$&=+-!¡¿?%()_<>@0123456789áéíóúÁÉÍÓÚabcdefghijklmnñopqrstuvwxyzABCDEFGHIJKLMNÑOPQRSTUVWXYZ"
             If letrasvalidas.Contains(e.KeyChar.ToString.ToLower) = False Then
                 e.KeyChar = ""

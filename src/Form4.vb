@@ -44,7 +44,7 @@ Public Class Form4
         eMailSubject = "Activation Account Request"
         tbox_support.Enabled = False
         tbox_support.Text = ""
-        tbox_support.Text = eMailSubject + ": " + Chr(13) + Chr(10) + "(ACCOUNT USER INFORMATION WILL BE SENT)"
+        tbox_support.Text = eMailSubject + ": " + vbCrLf + "(ACCOUNT USER INFORMATION WILL BE SENT)"
     End Sub
 
     Private Sub rbn_resetpwd_CheckedChanged(sender As Object, e As EventArgs) Handles rbn_resetpwd.CheckedChanged
@@ -53,14 +53,14 @@ Public Class Form4
             eMailSubject = "Reset Account Password Request (Not Logged)"
             tbox_support.Enabled = True
             tbox_support.Text = ""
-            tbox_support.Text = eMailSubject + ": " + Chr(13) + Chr(10) + "(INFORMATION WILL BE VERIFIED AND VALIDATED)" + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "USER: " + "WriteHereYourUser" + Chr(13) + Chr(10) + "EMAIL: " + "WriteHereYourEmail" + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "NAME: " + "WriteHereYourName" + Chr(13) + Chr(10) + "LAST NAME: " + "WriteHereYourLastName" + Chr(13) + Chr(10) + "INSTITUTION: " + "WriteHereYourOrganization"
+            tbox_support.Text = eMailSubject + ": " + vbCrLf + "(INFORMATION WILL BE VERIFIED AND VALIDATED)" + vbCrLf + vbCrLf + "USER: " + "WriteHereYourUser" + vbCrLf + "EMAIL: " + "WriteHereYourEmail" + vbCrLf + vbCrLf + "NAME: " + "WriteHereYourName" + vbCrLf + "LAST NAME: " + "WriteHereYourLastName" + vbCrLf + "INSTITUTION: " + "WriteHereYourOrganization"
         End If
         If (loggedin = 1) Then
             'User is logged
             eMailSubject = "Reset Account Password Request"
             tbox_support.Enabled = False
             tbox_support.Text = ""
-            tbox_support.Text = eMailSubject + ": " + Chr(13) + Chr(10) + "(ACCOUNT USER INFORMATION WILL BE SENT)"
+            tbox_support.Text = eMailSubject + ": " + vbCrLf + "(ACCOUNT USER INFORMATION WILL BE SENT)"
 
         End If
     End Sub
@@ -69,14 +69,14 @@ Public Class Form4
         eMailSubject = "Reset Account Installation Request"
         tbox_support.Enabled = True
         tbox_support.Text = ""
-        tbox_support.Text = eMailSubject + ": " + Chr(13) + Chr(10) + "(ACCOUNT USER INFORMATION WILL BE SENT)" + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "REASON: "
+        tbox_support.Text = eMailSubject + ": " + vbCrLf + "(ACCOUNT USER INFORMATION WILL BE SENT)" + vbCrLf + vbCrLf + "REASON: "
     End Sub
 
     Private Sub rbn_correction_CheckedChanged(sender As Object, e As EventArgs) Handles rbn_correction.CheckedChanged
         eMailSubject = "Update User Information Request"
         tbox_support.Enabled = True
         tbox_support.Text = ""
-        tbox_support.Text = eMailSubject + ": " + Chr(13) + Chr(10) + "(ACCOUNT USER INFORMATION WILL BE SENT)" + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "REQUEST: "
+        tbox_support.Text = eMailSubject + ": " + vbCrLf + "(ACCOUNT USER INFORMATION WILL BE SENT)" + vbCrLf + vbCrLf + "REQUEST: "
     End Sub
 
     Private Sub rbn_errorreport_CheckedChanged(sender As Object, e As EventArgs) Handles rbn_errorreport.CheckedChanged
@@ -85,14 +85,14 @@ Public Class Form4
             eMailSubject = "User Notification and Error Report (Not Logged)"
             tbox_support.Enabled = True
             tbox_support.Text = ""
-            tbox_support.Text = eMailSubject + ": " + Chr(13) + Chr(10) + "(INFORMATION WILL BE VERIFIED AND VALIDATED)" + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "USER: " + "WriteHereYourUser" + Chr(13) + Chr(10) + "EMAIL: " + "WriteHereYourEmail" + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "REPORT: "
+            tbox_support.Text = eMailSubject + ": " + vbCrLf + "(INFORMATION WILL BE VERIFIED AND VALIDATED)" + vbCrLf + vbCrLf + "USER: " + "WriteHereYourUser" + vbCrLf + "EMAIL: " + "WriteHereYourEmail" + vbCrLf + vbCrLf + "REPORT: "
         End If
         If (loggedin = 1) Then
             'User is logged
             eMailSubject = "User Notification and Error Report"
             tbox_support.Enabled = True
             tbox_support.Text = ""
-            tbox_support.Text = eMailSubject + ": " + Chr(13) + Chr(10) + "(ACCOUNT USER INFORMATION WILL BE SENT)" + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "REPORT: "
+            tbox_support.Text = eMailSubject + ": " + vbCrLf + "(ACCOUNT USER INFORMATION WILL BE SENT)" + vbCrLf + vbCrLf + "REPORT: "
 
         End If
     End Sub
@@ -101,7 +101,7 @@ Public Class Form4
         eMailSubject = "User Special Request"
         tbox_support.Enabled = True
         tbox_support.Text = ""
-        tbox_support.Text = eMailSubject + ": " + Chr(13) + Chr(10) + "(ACCOUNT USER INFORMATION WILL BE SENT)" + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "REQUEST: "
+        tbox_support.Text = eMailSubject + ": " + vbCrLf + "(ACCOUNT USER INFORMATION WILL BE SENT)" + vbCrLf + vbCrLf + "REQUEST: "
     End Sub
     Private Sub btn_sendrequest_Click(sender As Object, e As EventArgs) Handles btn_sendrequest.Click
         'Send Requesting/Support/Contact
@@ -110,7 +110,7 @@ Public Class Form4
             eMailContent = tbox_support.Text
         End If
         If (loggedin = 1) Then
-            eMailContent = tbox_support.Text + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "USER: " + DBuser + Chr(13) + Chr(10) + "EMAIL: " + DBemal + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "NAME: " + DBname + Chr(13) + Chr(10) + "LAST NAME: " + DBapat + Chr(13) + Chr(10) + "INSTITUTION: " + DBuorg + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "USER ID: " + DBidus
+            eMailContent = tbox_support.Text + vbCrLf + vbCrLf + "USER: " + DBuser + vbCrLf + "EMAIL: " + DBemal + vbCrLf + vbCrLf + "NAME: " + DBname + vbCrLf + "LAST NAME: " + DBapat + vbCrLf + "INSTITUTION: " + DBuorg + vbCrLf + vbCrLf + "USER ID: " + DBidus
         End If
 
         Try
