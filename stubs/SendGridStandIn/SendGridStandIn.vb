@@ -23,17 +23,17 @@ Public Module SendGridStandIn
         Dim listener As New HttpListener()
         listener.Prefixes.Add(prefix)
         listener.Start()
-        Dim loop_ As New Thread(Sub()
-                                    While listener.IsListening
-                                        Try
-                                            Answer(listener.GetContext(), outbox)
-                                        Catch ex As HttpListenerException
-                                        Catch ex As ObjectDisposedException
-                                            Exit While
-                                        End Try
-                                    End While
-                                End Sub) With {.IsBackground = True}
-        loop_.Start()
+        Dim listenLoop As New Thread(Sub()
+                                         While listener.IsListening
+                                             Try
+                                                 Answer(listener.GetContext(), outbox)
+                                             Catch ex As HttpListenerException
+                                             Catch ex As ObjectDisposedException
+                                                 Exit While
+                                             End Try
+                                         End While
+                                     End Sub) With {.IsBackground = True}
+        listenLoop.Start()
         Return listener
     End Function
 
