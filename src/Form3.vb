@@ -67,7 +67,7 @@ Partial Public Class Form3
                             Dim cmd As New MySqlCommand(sql, con)
                             cmd.Parameters.AddWithValue("@password", pwd_new)
                             cmd.Parameters.AddWithValue("@user", DBuser)
-                            Dim data As MySqlDataReader = cmd.ExecuteReader
+                            cmd.ExecuteReader()
                             MsgBox("Password has been successfully updated, please login again", MsgBoxStyle.Information, "USER PASSWORD UPDATED")
                             Me.Close()
                             Form1.Close()

@@ -128,17 +128,14 @@ Public Class Form4
             Dim apiKey = "YOUR_SENDGRID_API_KEY"
             Dim client As New SendGridClient(apiKey, My.Settings.SendGridHost)
             Dim from As New EmailAddress("noreply@support.example", "Mirario HelpDesk USER")
-            Dim subject As String = eMailSubject
             Dim [to] As New EmailAddress("support@support.example", "Mirario HelpDesk Support")
-            Dim plainTextContent As String = eMailContent
             Dim htmlContent As String = ""
-            Dim msg = MailHelper.CreateSingleEmail(from, [to], subject, plainTextContent, htmlContent)
+            Dim msg = MailHelper.CreateSingleEmail(from, [to], eMailSubject, eMailContent, htmlContent)
             Dim response = Await client.SendEmailAsync(msg)
             If Not response.IsSuccessStatusCode Then Throw New Exception(response.StatusCode.ToString())
             MsgBox("Message was sent to MIRARIO SUPPORT TEAM", MsgBoxStyle.Information, "MESSAGE SUCCESSFULLY SENT")
         Catch ex As Exception
-            Dim ErrorExceptionMessage = ex.Message
-            MessageBox.Show("Error: " & ErrorExceptionMessage, "Error in HOST SERVICE for message processing", MessageBoxButtons.OK)
+            MessageBox.Show("Error: " & ex.Message, "Error in HOST SERVICE for message processing", MessageBoxButtons.OK)
         End Try
     End Sub
 
